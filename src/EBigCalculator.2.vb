@@ -28,6 +28,7 @@ Partial Public Class EBigCalculator
         Dim i As Short
         Try
             BgBgCType = "O00200R"
+            BCColor = "0"               ' 同意せずに閉じても7文字の設定文字列を書く
             Dim DriveInfo As String
             ' The C: drive's type and volume serial identify the machine. When they match the
             ' saved Drive setting, the saved settings are restored and the terms are skipped.

@@ -454,11 +454,11 @@ Ret1:
         If nf <> 0 Then GoTo ErrRtn
         _zIndex = nn
         For nf = 0 To nn
-            ' Evaluation stops at the first stage that returns nonzero, and no result is
-            ' stored.
-            If FormulaExe.FmDFunc(n(nf), MemoAE, XValues, _zIndex, _zValues) <> 0 Then Exit Sub
-            If FormulaExe.FmDmdm(n(nf), MemoAE, XValues, _zIndex, _zValues) <> 0 Then Exit Sub
-            If FormulaExe.FmDas(n(nf), MemoAE, XValues, _zIndex, _zValues) <> 0 Then Exit Sub
+            ' Evaluation stops at the first stage that returns nonzero, no result is stored,
+            ' and the formula is left for editing.
+            If FormulaExe.FmDFunc(n(nf), MemoAE, XValues, _zIndex, _zValues) <> 0 Then GoTo ErrRtn
+            If FormulaExe.FmDmdm(n(nf), MemoAE, XValues, _zIndex, _zValues) <> 0 Then GoTo ErrRtn
+            If FormulaExe.FmDas(n(nf), MemoAE, XValues, _zIndex, _zValues) <> 0 Then GoTo ErrRtn
             _zValues(nf) = _zValues(_zIndex - 1)
         Next nf
         ' The result goes in the first free slot from 0 to 100. nf = 101 means every slot is
