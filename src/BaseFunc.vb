@@ -64,7 +64,7 @@ Module BaseFunc
                 Case "Ln" : z = DLn(x)
                 Case "Log" : z = DLog(x)
                 Case "e^" : z = DExp(x)
-                Case "Abs" : z = New Dec(BigInteger.Abs(x.M), x.E)
+                Case "Abs" : z = DAbs(x)
                 Case "Round" : z = DRound(x)
                 Case "Fix" : z = DFix(x)
                 Case "Pai" : z = Pai()
@@ -239,6 +239,10 @@ Module BaseFunc
         Return New Dec(-x.M, x.E)
     End Function
 
+    Private Function DAbs(ByVal x As Dec) As Dec
+        Return New Dec(BigInteger.Abs(x.M), x.E)
+    End Function
+
     Private Function DAdd(ByVal a As Dec, ByVal b As Dec) As Dec
         If a.M.IsZero Then Return Rnd(b, Wp)
         If b.M.IsZero Then Return Rnd(a, Wp)
@@ -313,7 +317,7 @@ Module BaseFunc
     Private Function DMod(ByVal a As Dec, ByVal b As Dec) As Dec
         If b.M.IsZero Then Throw New DivideByZeroException()
         If a.M.IsZero Then Return a
-        Dim aa As New Dec(BigInteger.Abs(a.M), a.E), ab As New Dec(BigInteger.Abs(b.M), b.E)
+        Dim aa As Dec = DAbs(a), ab As Dec = DAbs(b)
         If DCmp(aa, ab) < 0 Then Return Rnd(a, Wp)
         Dim e As Long = Math.Min(a.E, b.E)
         Dim bm As BigInteger = ab.M * Pow10(CInt(b.E - e))
@@ -399,7 +403,7 @@ Module BaseFunc
             Wp = save
             Return Rnd(r, Wp)
         End If
-        If DCmp(New Dec(BigInteger.Abs(a.M), a.E), DI(1)) = 0 Then
+        If DCmp(DAbs(a), DI(1)) = 0 Then
             ' ±1 の整数乗
             Return DI(If(a.M.Sign < 0 And Not ToBig(b).IsEven, -1, 1))
         End If
@@ -590,7 +594,7 @@ Module BaseFunc
 
     Private Function DAtan(ByVal x As Dec) As Dec
         If x.M.IsZero Then Return x
-        If DCmp(New Dec(BigInteger.Abs(x.M), x.E), DI(1)) > 0 Then
+        If DCmp(DAbs(x), DI(1)) > 0 Then
             Dim hp As Dec = DDiv(Pai(), DI(2))
             Return DSub(If(x.M.Sign > 0, hp, Neg(hp)), DAtan(DDiv(DI(1), x)))
         End If
@@ -616,7 +620,7 @@ Module BaseFunc
     End Function
 
     Private Function DAsin(ByVal x As Dec) As Dec
-        Dim c As Integer = DCmp(New Dec(BigInteger.Abs(x.M), x.E), DI(1))
+        Dim c As Integer = DCmp(DAbs(x), DI(1))
         If c > 0 Then Throw New ArithmeticException("逆正弦の範囲外")
         If c = 0 Then
             Dim hp As Dec = DDiv(Pai(), DI(2))
@@ -626,7 +630,7 @@ Module BaseFunc
     End Function
 
     Private Function DAcos(ByVal x As Dec) As Dec
-        If DCmp(New Dec(BigInteger.Abs(x.M), x.E), DI(1)) > 0 Then Throw New ArithmeticException("逆余弦の範囲外")
+        If DCmp(DAbs(x), DI(1)) > 0 Then Throw New ArithmeticException("逆余弦の範囲外")
         If DCmp(x, DI(-1)) = 0 Then Return Pai()
         Return DMul(DI(2), DAtan(DSqrt(DDiv(DSub(DI(1), x), DAdd(DI(1), x)))))
     End Function
@@ -648,7 +652,7 @@ Module BaseFunc
 
     Private Function DTanh(ByVal x As Dec) As Dec
         If x.M.IsZero Or Tp(x) < -Wp Then Return x
-        If Lg(New Dec(BigInteger.Abs(x.M), x.E)) > Math.Log10((Wp + 5) * 1.2) Then Return DI(x.M.Sign)
+        If Lg(x) > Math.Log10((Wp + 5) * 1.2) Then Return DI(x.M.Sign)
         Dim sv As Integer = Wp
         Wp += CInt(Math.Max(0, -Tp(x))) + 5
         Dim e2 As Dec = DExp(DMul(DI(2), x))
@@ -661,7 +665,7 @@ Module BaseFunc
         If x.M.IsZero Or Tp(x) < -Wp Then Return x
         Dim sv As Integer = Wp
         Wp += CInt(Math.Max(0, -Tp(x))) + 5
-        Dim ax As New Dec(BigInteger.Abs(x.M), x.E)
+        Dim ax As Dec = DAbs(x)
         Dim r As Dec = DLn(DAdd(ax, DSqrt(DAdd(DMul(ax, ax), DI(1)))))
         If x.M.Sign < 0 Then r = Neg(r)
         Wp = sv
@@ -678,7 +682,7 @@ Module BaseFunc
     End Function
 
     Private Function DAtanh(ByVal x As Dec) As Dec
-        If DCmp(New Dec(BigInteger.Abs(x.M), x.E), DI(1)) >= 0 Then Throw New ArithmeticException("逆双曲線正接の範囲外")
+        If DCmp(DAbs(x), DI(1)) >= 0 Then Throw New ArithmeticException("逆双曲線正接の範囲外")
         If x.M.IsZero Or Tp(x) < -Wp Then Return x
         Dim sv As Integer = Wp
         Wp += CInt(Math.Max(0, -Tp(x))) + 5

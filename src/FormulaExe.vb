@@ -84,7 +84,7 @@ Module FormulaExe
     ''' </summary>
     Function FmDFunc(ByRef piece As String, ByVal MemoAE() As XGFloat, ByVal XValues() As XGFloat, ByRef zIndex As Short, ByVal zValues() As XGFloat) As Short
         Dim i, n As Integer
-        Dim a, b As XGFloat
+        Dim a As XGFloat
         Dim tk As List(Of String) = FmTokens(piece)
 
         If tk Is Nothing Then Return -1
@@ -102,12 +102,7 @@ Module FormulaExe
         Do While i >= 0
             Select Case FmPickUp(tk(i))
                 Case 5
-                    If i = 0 OrElse FmPickUp(tk(i - 1)) <> 2 Then Return FmErr("^ の前に数値がありません。")
-                    n = FmOperand(tk, i + 1, MemoAE, XValues, zValues, b)
-                    If n < 0 Then Return -1
-                    If n = 0 Then Return FmErr("^ の後に数値がありません。")
-                    If FmValue(tk(i - 1), MemoAE, XValues, zValues, a) <> 0 Then Return -1
-                    If FmCalc("^", a, b, tk, i - 1, n + 2, zIndex, zValues) <> 0 Then Return -1
+                    If FmBinary(tk, i, MemoAE, XValues, zIndex, zValues) <> 0 Then Return -1
                     i -= 1
                 Case 6
                     n = FmOperand(tk, i + 1, MemoAE, XValues, zValues, a)
@@ -125,20 +120,14 @@ Module FormulaExe
     ''' * / Mod を左から計算する。
     ''' </summary>
     Function FmDmdm(ByRef piece As String, ByVal MemoAE() As XGFloat, ByVal XValues() As XGFloat, ByRef zIndex As Short, ByVal zValues() As XGFloat) As Short
-        Dim i, n As Integer
-        Dim a, b As XGFloat
+        Dim i As Integer
         Dim tk As List(Of String) = FmTokens(piece)
 
         If tk Is Nothing Then Return -1
         i = 0
         Do While i < tk.Count
             If FmPickUp(tk(i)) = 4 Then
-                If i = 0 OrElse FmPickUp(tk(i - 1)) <> 2 Then Return FmErr(tk(i) & " の前に数値がありません。")
-                n = FmOperand(tk, i + 1, MemoAE, XValues, zValues, b)
-                If n < 0 Then Return -1
-                If n = 0 Then Return FmErr(tk(i) & " の後に数値がありません。")
-                If FmValue(tk(i - 1), MemoAE, XValues, zValues, a) <> 0 Then Return -1
-                If FmCalc(tk(i), a, b, tk, i - 1, n + 2, zIndex, zValues) <> 0 Then Return -1
+                If FmBinary(tk, i, MemoAE, XValues, zIndex, zValues) <> 0 Then Return -1
             Else
                 i += 1
             End If
@@ -296,6 +285,17 @@ Module FormulaExe
         If FmValue(tk(k + n), MemoAE, XValues, zValues, v) <> 0 Then Return -1
         v.Sign = v.Sign * sg
         Return n + 1
+    End Function
+
+    ' tk(i) の2項演算子を前後の数値で計算し、左の数値から右の数値（符号を含む）までを値の参照に置き換える。
+    Private Function FmBinary(ByVal tk As List(Of String), ByVal i As Integer, ByVal MemoAE() As XGFloat, ByVal XValues() As XGFloat, ByRef zIndex As Short, ByVal zValues() As XGFloat) As Short
+        Dim a, b As XGFloat
+        If i = 0 OrElse FmPickUp(tk(i - 1)) <> 2 Then Return FmErr(tk(i) & " の前に数値がありません。")
+        Dim n As Integer = FmOperand(tk, i + 1, MemoAE, XValues, zValues, b)
+        If n < 0 Then Return -1
+        If n = 0 Then Return FmErr(tk(i) & " の後に数値がありません。")
+        If FmValue(tk(i - 1), MemoAE, XValues, zValues, a) <> 0 Then Return -1
+        Return FmCalc(tk(i), a, b, tk, i - 1, n + 2, zIndex, zValues)
     End Function
 
     ' Functs で計算し、tk の k から n 個の字句をその値の参照に置き換える。
