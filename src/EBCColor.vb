@@ -45,8 +45,9 @@ Public Class EBCColor
 
 
     Private Sub btnReturn_Click(sender As Object, e As EventArgs) Handles btnReturn.Click
-        ' Hides rather than closes, so the same instance can be shown again.
-        Me.Hide()
+        ' Closing a form shown by ShowDialog only hides it, and unlike Hide it lets the owner be
+        ' enabled again.
+        Me.Close()
     End Sub
 
 

@@ -418,9 +418,9 @@ Partial Public Class EBigCalculator
             [CStr] = "B"
         End If
         [CStr] = [CStr] & BCColor
-        ' "0" is prefixed to pad the count to four characters, so "200" becomes "0200" and "3000"
-        ' stays "3000".
-        [CStr] = [CStr] & Microsoft.VisualBasic.Right("0" & lbFigures.Text, 4)
+        ' "000" is prefixed to pad the count to four characters, so "50" becomes "0050", "200"
+        ' becomes "0200" and "3000" stays "3000".
+        [CStr] = [CStr] & Microsoft.VisualBasic.Right("000" & lbFigures.Text, 4)
         [CStr] = [CStr] & Microsoft.VisualBasic.Left(lbAngle.Text, 1)
         ' Type is written only when the string has changed, but Save always runs so that a newly
         ' stored Drive is kept.

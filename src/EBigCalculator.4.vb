@@ -152,15 +152,15 @@ Partial Public Class EBigCalculator
                 Num0 = Strings.Left(Num0, i + nFE) + "." + Mid(Num0, i + nFE + 1)
             End If
         Else
-            ' For example, "1.25e-2" gives i = 1 and l = 1, so one zero goes after "0.":
-            ' "0.0125". An exponent of zero gives l = -i and takes the Else branch, which puts
-            ' the point back after i digits.
-            l = -nFE - i
+            ' i counts a leading "-", so l counts the zeros after "0." from the first digit. For
+            ' example, "-1.25e-2" gives i = 2 and l = 1: "-0.0125". An exponent of zero gives
+            ' l < 0 and takes the Else branch, which puts the point back after i characters.
+            l = -nFE - i + ssgd - 1
             If l >= 0 Then
                 Dim smF As String = New String("0", l)
                 Num0 = Strings.Left(Num0, ssgd - 1) + "0." + smF + Mid(Num0, ssgd)
             Else
-                Num0 = Strings.Left(Num0, -l) + "." + Mid(Num0, -l + 1)
+                Num0 = Strings.Left(Num0, i + nFE) + "." + Mid(Num0, i + nFE + 1)
             End If
         End If
         tbNum.Text = Num0
@@ -563,6 +563,8 @@ TKB1:
     End Sub
     Public Sub TopNum2()
         lbIR.Text = "Input"
+        ' Typing over a recalled value: the slot is now held by the typed text (Flags 1).
+        XValues(_currentXIndex).Flags = 1
         tbNum.Text = ""
     End Sub
 #End Region

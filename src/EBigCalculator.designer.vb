@@ -1348,6 +1348,7 @@ Partial Class EBigCalculator
         Me.lbAngle.Font = New System.Drawing.Font("Century", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lbAngle.ForeColor = System.Drawing.Color.SteelBlue
         Me.lbAngle.Location = New System.Drawing.Point(5, 20)
+        Me.lbAngle.MinimumSize = New System.Drawing.Size(50, 15)
         Me.lbAngle.Name = "lbAngle"
         Me.lbAngle.Size = New System.Drawing.Size(48, 14)
         Me.lbAngle.TabIndex = 4

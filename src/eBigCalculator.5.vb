@@ -88,12 +88,13 @@ Partial Public Class EBigCalculator
                 st = Strings.Left(Ist, j - 1)
                 Ist = Mid(Ist, j)
                 '位取り
+                ' A DMS text (with "ﾟ") keeps its degrees whole: no grouping, no leading zero dropped.
                 If j = 1 Then
                     ' ".5" becomes "0.5" and "-.5" becomes "-0.5".
                     st = "0"
                 ElseIf j = 2 Then
                     If Strings.Left(st, 1) = "-" Then st = "-0"
-                ElseIf j > 10 Then
+                ElseIf j > 10 And InStr(1, st, "ﾟ") = 0 Then
                     ' Spaces go in from the decimal point leftward in groups of ten, and working
                     ' from the right keeps the positions not yet used valid. A sign counts as a
                     ' character. Example: 12 integer digits give j = 13 and a space after 2
@@ -104,7 +105,7 @@ Partial Public Class EBigCalculator
                     Next i
                 End If
                 '先頭の0を削除
-                If j > 2 And Strings.Left(st, 1) = "0" Then st = Mid(st, 2)
+                If j > 2 And Strings.Left(st, 1) = "0" And InStr(1, st, "ﾟ") = 0 Then st = Mid(st, 2)
                 '小数点以下（10桁ごとに空白挿入）
                 le = Len(Ist)
                 ' Sst keeps the point and ten digits, then each further ten digits after a space:

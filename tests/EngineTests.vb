@@ -53,6 +53,34 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub FeBackToFixedKeepsZerosAfterSign()
+        Ui.Run(Sub()
+                   Dim c = Ui.Calc()
+                   For Each t In {({"0.0125 +/-", "-0.0125"}), ({"0.0125", "0.0125"}), ({"0.15 +/-", "-0.15"}), ({"1.5 +/-", "-1.5"})}
+                       Keys(c, t(0) & " =")
+                       c.cmbFE.PerformClick()
+                       c.cmbFE.PerformClick()
+                       Assert.Equal(t(1), Num(c))
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DmsShowsWholeDegrees()
+        Ui.Run(Sub()
+                   Dim c = Ui.Calc()
+                   For Each t In {({"0.5", "0ﾟ_30'_0."}), ({"123.5125", "123ﾟ_30'_45."}), ({"12.5125 +/-", "-12ﾟ_30'_45."})}
+                       Keys(c, t(0) & " =")
+                       Dim n = Num(c)
+                       c.cmbDMS.PerformClick()
+                       Assert.Equal(t(1), Num(c))
+                       c.cmbDMS.PerformClick()
+                       Assert.Equal(n, Num(c))
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MemoriesAddRecallAndClear()
         Ui.Run(Sub()
                    Dim c = Ui.Calc()

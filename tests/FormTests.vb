@@ -35,6 +35,12 @@ Public Class FormTests
                    Assert.Equal(Color.FromArgb(128, 255, 128), c.BackColor)
                    Assert.Equal("850", c.lbFigures.Text)
                    Assert.Equal("Radian", c.lbAngle.Text)
+
+                   ' 50 桁も4文字に詰めて保存し、角度の単位が残る
+                   c = Ui.Calc("O00050R")
+                   c.終了ToolStripMenuItem.PerformClick()
+                   eBigCalculator_VBNET.My.MySettings.Default.Reload()
+                   Assert.Equal("O00050R", eBigCalculator_VBNET.My.MySettings.Default.Type)
                End Sub)
     End Sub
 
@@ -85,6 +91,8 @@ Public Class FormTests
                    c.色指定フォームToolStripMenuItem.PerformClick()
                    Assert.Equal("7", c.BCColor)
                    Assert.Equal(Color.FromArgb(128, 255, 128), c.BackColor)
+                   ' 戻るの後も電卓は使える
+                   Assert.True(c.Enabled)
                End Sub)
     End Sub
 
