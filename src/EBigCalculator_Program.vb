@@ -245,8 +245,8 @@ Partial Public Class EBigCalculator
         ElseIf (lbIR.Text = "数式の入力中") Then
             tbFormula.Text = ""
         ElseIf Strings.Left(lbIR.Text, 5) = "Input" Or Strings.Left(lbIR.Text, 15) = " Recalled Memo." Then
-            lbIR.Text = "Input"
-            tbNum.Text = ""
+            ' As when typing over a recalled value, the slot is now held by the typed text.
+            TopNum2()
             tbNume.Visible = False
         End If
     End Sub

@@ -52,19 +52,24 @@ Public Class FormulaTests
     <Fact>
     Public Sub RetypedVariableIsUsedBy1ByxAndMemoryAdd()
         Ui.Run(Sub()
-                   Dim c = Ui.Calc("B00200R")
-                   Exec(c, "X01 * 2")
-                   Keys(c, "3 =")
-                   Assert.Equal("6.", Num(c))
-                   ' 呼び出された X01 = 3 の上に 6 を打つ
-                   Keys(c, "= = 6")
-                   c.Memo_Control("A", "Add")
-                   Keys(c, "1/x")
-                   Assert.StartsWith("0.16666666666", Num(c))
-                   Keys(c, "=")
-                   Assert.StartsWith("0.33333333333", Num(c))
-                   c.Memo_Control("A", "ReC")
-                   Assert.Equal("6.", Num(c))
+                   ' 呼び出された X01 = 3 の上に 6 を打つ。CE で消してから打っても同じ
+                   For Each ce In {False, True}
+                       Dim c = Ui.Calc("B00200R")
+                       Exec(c, "X01 * 2")
+                       Keys(c, "3 =")
+                       Assert.Equal("6.", Num(c))
+                       Keys(c, "= =")
+                       Assert.Equal("3.", Num(c))
+                       If ce Then c.cmbClearEntry.PerformClick()
+                       Keys(c, "6")
+                       c.Memo_Control("A", "Add")
+                       Keys(c, "1/x")
+                       Assert.StartsWith("0.16666666666", Num(c))
+                       Keys(c, "=")
+                       Assert.StartsWith("0.33333333333", Num(c))
+                       c.Memo_Control("A", "ReC")
+                       Assert.Equal("6.", Num(c))
+                   Next
                End Sub)
     End Sub
 
