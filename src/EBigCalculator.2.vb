@@ -372,6 +372,12 @@ Partial Public Class EBigCalculator
             End With
         Next
 
+        ' The buffers take their size from the restored digit count.
+        Ksize = CShort(Val(lbFigures.Text))
+        ' This is the number of 10-digit units, rounded up. For example, 200 digits gives
+        ' Fix(19.99) + 1 = 20, and 205 gives Fix(20.49) + 1 = 21. The 0.01 stops an exact multiple
+        ' of 10 from gaining an extra unit.
+        Nsize = CShort(Fix(Ksize / 10 - 0.01) + 1)
         For i = 0 To 200
             XValues(i) = New XGFloat(Nsize)
         Next
@@ -394,11 +400,6 @@ Partial Public Class EBigCalculator
         NumberScrollBar.Height = 70
         ' Clear runs again now that the value buffers exist.
         Call cmbClear_Click(Nothing, Nothing)
-        Ksize = CShort(Val(lbFigures.Text))
-        ' This is the number of 10-digit units, rounded up. For example, 200 digits gives
-        ' Fix(19.99) + 1 = 20, and 205 gives Fix(20.49) + 1 = 21. The 0.01 stops an exact multiple
-        ' of 10 from gaining an extra unit.
-        Nsize = CShort(Fix(Ksize / 10 - 0.01) + 1)
         ' For example, 200 digits gives a maximum of 200 / 50 + 1 = 5.
         NumberScrollBar.Maximum = CInt(Ksize / 50 + 1)
         _currentXIndex = -1

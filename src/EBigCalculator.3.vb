@@ -243,7 +243,8 @@ Partial Public Class EBigCalculator
             ' Turning "e" into "e+" gives the exponent the explicit sign that cmbNumPM overwrites
             ' when +/- is pressed.
             If e.KeyCode = Keys.E Then
-                tbNum.Text = Replace(tbNum.Text, "e", "e+")
+                ' A sign already there is kept.
+                If InStr(tbNum.Text, "e+") + InStr(tbNum.Text, "e-") = 0 Then tbNum.Text = Replace(tbNum.Text, "e", "e+")
                 tbFormula.Focus()
                 tbNum.Focus()
                 Exit Sub
@@ -418,9 +419,10 @@ Partial Public Class EBigCalculator
                     End If
                 End If
 
-                ' In this mode the text keeps a leading blank, so " 12" becomes " -12" and back.
-                If Strings.Left(tbNum.Text, 2) = " -" Then
-                    tbNum.Text = " " + Mid(tbNum.Text, 3)
+                ' In this mode the text keeps a leading blank, so " 12" becomes " -12" and back. At
+                ' 100 digits or less an empty line comes first, so it is passed over.
+                If Strings.Left(Replace(tbNum.Text, vbCrLf, ""), 2) = " -" Then
+                    tbNum.Text = " " + Mid(Replace(tbNum.Text, vbCrLf, ""), 3)
                 Else
                     tbNum.Text = " -" + Mid(tbNum.Text, 2)
                 End If
@@ -439,8 +441,9 @@ Partial Public Class EBigCalculator
         Else    'lbMode.Text = "数式計算"
             If Strings.Left(lbIR.Text, 5) = "Input" Or Strings.Left(lbIR.Text, 15) = " Recalled Memo." Then   '指数部の符号変換
                 If i = Nothing Or Strings.Left(lbIR.Text, 15) = " Recalled Memo." Then      '指数表示がないか、呼出メモリの場合
-                    If Strings.Left(tbNum.Text, 2) = " -" Then
-                        tbNum.Text = Mid(tbNum.Text, 3)
+                    ' The empty line before a number of 100 digits or less is passed over.
+                    If Strings.Left(Replace(tbNum.Text, vbCrLf, ""), 2) = " -" Then
+                        tbNum.Text = Mid(Replace(tbNum.Text, vbCrLf, ""), 3)
                     Else
                         tbNum.Text = "-" + tbNum.Text
                     End If

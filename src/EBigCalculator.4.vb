@@ -113,6 +113,8 @@ Partial Public Class EBigCalculator
                 Num0 = Strings.Left(Num0, ssgd - 1) + Mid(Num0, ssgd + 1)
                 l = l - 1
             End While
+            ' Zero has no digit left to put before the point, so it stays as it is.
+            If Mid(Num0, ssgd) = "" Then Exit Sub
             i = Len(Num0)
             While Strings.Right(Num0, 1) = "0"              '=> Rounded Unit Fig.
                 i = i - 1

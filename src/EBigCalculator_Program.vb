@@ -449,8 +449,10 @@ Partial Public Class EBigCalculator
     End Sub
     '  '=============cmbMemoPlus.Click:メモリへの追加
     Private Sub cmbMemoPlus_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbMemoPlus.Click
+        ' Clicking the armed add button again disarms it.
         If (cmbMemoPlus.BackColor = Color.FromArgb(192, 255, 192)) Then
             cmbMemoPlus.BackColor = Color.FromKnownColor(KnownColor.Control)
+            Return
         End If
         ' Add is not armed while the display holds an invalid-value message.
         If InStr(1, tbNum.Text, "正常値でない") <> 0 Then Return ' 2018.8.28 追加

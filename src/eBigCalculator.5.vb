@@ -148,9 +148,9 @@ Partial Public Class EBigCalculator
                 Ist = " " & Ist
                 ' Each pass puts a CRLF and a space after 56 characters. Every display line is
                 ' therefore a space, 55 characters and CRLF, 58 characters in all, and the /58
-                ' arithmetic in tbNum_Scroll and at the Maximum setting relies on this. Breaks
-                ' stop at NumberScrollBar.Maximum, leaving any rest on the last line.
-                Do While Lpos < NumberScrollBar.Maximum
+                ' arithmetic in tbNum_Scroll and at the Maximum setting relies on this. At most
+                ' Ksize / 50 + 1 breaks are made, leaving any rest on the last line.
+                Do While Lpos < CInt(Ksize / 50 + 1)
                     i = i + 58
                     Rs = Mid(Ist, i + 1)
                     If Rs = "" Then Exit Do
@@ -220,6 +220,7 @@ Partial Public Class EBigCalculator
                     ' 6.
                     NumberScrollBar.Maximum = Fix(Len(tbNum.Text) / 58) + 1
                     NumberScrollBar.Value = 1
+                    vscbNumOldValue = NumberScrollBar.Value
                     NumLineChange()
                 End If
             End If

@@ -33,6 +33,14 @@ Public Class EngineTests
                    Ui.Reply(DialogResult.OK)
                    Keys(c, "0 1/x")
                    Assert.Equal("逆数の計算|ゼロの逆数はとれません。", Ui.Shown(0))
+                   ' 100桁以下では数値欄が空行で始まる。+/- 二度で元の符号に戻る
+                   c = Ui.Calc("O00050R")
+                   Keys(c, "12 +/- +/-")
+                   Assert.Equal("12", Num(c))
+                   c = Ui.Calc("B00050R")
+                   c.tbFormula.Text = "X01 * 2"
+                   Keys(c, "= 12 +/- +/- =")
+                   Assert.Equal("24.", Num(c))
                End Sub)
     End Sub
 
@@ -49,6 +57,11 @@ Public Class EngineTests
                    Assert.Equal("12ﾟ_30'_45.", Num(c))
                    c.cmbDMS.PerformClick()
                    Assert.Equal("12.5125", Num(c))
+                   ' ゼロは F-E でもそのまま
+                   c.cmbClear.PerformClick()
+                   Keys(c, "0 =")
+                   c.cmbFE.PerformClick()
+                   Assert.Equal("0.", Num(c))
                End Sub)
     End Sub
 
@@ -90,6 +103,9 @@ Public Class EngineTests
                    Keys(c, "+ 1")
                    c.cmbMemoPlus.PerformClick() : c.cmbMemoA.PerformClick()
                    c.cmbMemoPlus.PerformClick() : c.cmbMemoB.PerformClick()
+                   Assert.Equal("3.5000000000...e+0", tip.GetToolTip(c.cmbMemoA))
+                   ' M+ をもう一度押すと解除され、A は変わらない
+                   c.cmbMemoPlus.PerformClick() : c.cmbMemoPlus.PerformClick() : c.cmbMemoA.PerformClick()
                    Assert.Equal("3.5000000000...e+0", tip.GetToolTip(c.cmbMemoA))
                    c.cmbMemoReCall.PerformClick() : c.cmbMemoA.PerformClick()
                    Assert.Equal("3.5", Num(c))

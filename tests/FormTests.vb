@@ -114,6 +114,11 @@ Public Class FormTests
                    Assert.Equal("", c.tbNum.Text)
                    Assert.Equal("", c.tbFormula.Text)
                    Assert.Equal("（入力値　または　計算結果）", c.lbIR.Text)
+
+                   ' 短い数の後の長い数も55文字ごとに改行する
+                   c = Ui.Calc("O01000R")
+                   Keys(c, New String("3"c, 250) & " √")
+                   Assert.All(c.tbNum.Lines, Sub(l) Assert.InRange(l.Length, 0, 56))
                End Sub)
     End Sub
 

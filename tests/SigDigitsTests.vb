@@ -46,6 +46,8 @@ Public Class SigDigitsTests
     Public Sub Standard200BringsDigitsBack()
         Ui.Run(Sub()
                    Dim c = Ui.Calc("O00300R")
+                   ' 起動時のメモリも保存した桁数の大きさ
+                   Assert.Equal(30, MemoA(c).Precision)
                    Ui.Reply(DialogResult.OK)
                    c.標準200桁に戻すToolStripMenuItem.PerformClick()
                    Assert.Equal(200, c.Ksize)
