@@ -295,10 +295,8 @@ Module BaseFunc
     Private Function DRound(ByVal a As Dec) As Dec
         If a.E >= 0 Then Return a
         If -a.E > NDig(a.M) Then Return DI(0)
-        Dim rm As BigInteger
-        Dim q As BigInteger = BigInteger.DivRem(a.M, Pow10(CInt(-a.E)), rm)
-        If BigInteger.Abs(rm) * 2 >= Pow10(CInt(-a.E)) Then q += a.M.Sign
-        Return New Dec(q, 0)
+        ' 整数部の桁数へ丸める
+        Return Rnd(a, CInt(NDig(a.M) + a.E))
     End Function
 
     ' 整数の値
