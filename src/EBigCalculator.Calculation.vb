@@ -32,7 +32,7 @@ Partial Public Class EBigCalculator
                             cmbFE_Click(Nothing, Nothing)
                             Num0 = tbNum.Text
                             If InStr(1, Num0, "e") Then
-                                MsgBoxBC("絶対値が範囲外のため度分秒への変換ができません", 0, "度分秒への変換")
+                                MsgBoxBC("絶対値が範囲外のため度分秒への変換ができません", vbOKOnly, "度分秒への変換")
                                 Exit Sub
                             End If
                         End If
@@ -469,7 +469,7 @@ Ret1:
             If XValues(nf).Flags = 1 Then Exit For
         Next
         If nf = 101 Then
-            MsgBoxBC("変数の数が制限を越えています(<100)。", 0, "数式モードの変数入力中")
+            MsgBoxBC("変数の数が制限を越えています(<100)。", vbOKOnly, "数式モードの変数入力中")
             Exit Sub
         End If
         _currentXIndex = nf
@@ -511,7 +511,7 @@ ErrRtn:
             nxmax += 1
             ' The count is checked before storing, so the 100th index is never written.
             If nxmax >= 100 Then
-                MsgBoxBC("数式内の変数の数が制限を越えました（<100）。", 0,
+                MsgBoxBC("数式内の変数の数が制限を越えました（<100）。", vbOKOnly,
                          "数式モードの変数入力準備")
                 Exit Sub
             End If

@@ -174,7 +174,7 @@ Partial Public Class EBigCalculator
                 End If
 
                 If k = Asc("+") Or k = Asc("-") Then
-                    Call MsgBoxBC("指数の符号変更はエディトモードを抜けてから、+/-ボタンで行ってください。", 0, "数値欄のエディトモード")
+                    Call MsgBoxBC("指数の符号変更はエディトモードを抜けてから、+/-ボタンで行ってください。", vbOKOnly, "数値欄のエディトモード")
                     tbFormula.Focus()
                     tbNum.Focus()
                     Exit Sub
@@ -199,7 +199,7 @@ Partial Public Class EBigCalculator
                     XValues(_currentXIndex).Flags = 1
                 Else
                     If lbIR.Text = "Input" Or (Strings.Left(lbIR.Text, 15) = " Recalled Memo.") Then
-                        If MsgBoxBC("数値欄のエディトモードへ移行します。" & vbLf & "キー入力のみ有効です。" & vbLf & "また、電卓ボタンショートカット機能は利用できません。" & vbLf & "このモードから抜け出るには、再度Shift+Ctrl+Enterキーを押します。", 4, "数値欄エディトモード") = vbYes Then
+                        If MsgBoxBC("数値欄のエディトモードへ移行します。" & vbLf & "キー入力のみ有効です。" & vbLf & "また、電卓ボタンショートカット機能は利用できません。" & vbLf & "このモードから抜け出るには、再度Shift+Ctrl+Enterキーを押します。", vbYesNo, "数値欄エディトモード") = vbYes Then
                             Dim i As Short
                             cmbBack.Tag = "nEdit"
                             tbNum.BackColor = Color.FromArgb(176, 248, 248)
@@ -303,7 +303,7 @@ Partial Public Class EBigCalculator
                     tbFormula.BackColor = Color.FromKnownColor(KnownColor.Window)
                 Else
                     If lbIR.Text = "数式の入力中" Then
-                        If MsgBoxBC("数式欄のエディトモードへ移行します。" & vbLf & "キー入力のみ有効です。" & vbLf & "また、電卓ボタンショートカット機能は利用できません。" & vbLf & "このモードから抜け出るには、再度Shift+Ctrl+Enterキーを押します。", 4, "数式欄エディトモード") = vbYes Then
+                        If MsgBoxBC("数式欄のエディトモードへ移行します。" & vbLf & "キー入力のみ有効です。" & vbLf & "また、電卓ボタンショートカット機能は利用できません。" & vbLf & "このモードから抜け出るには、再度Shift+Ctrl+Enterキーを押します。", vbYesNo, "数式欄エディトモード") = vbYes Then
                             cmbBack.Tag = "fEdit"
                             tbFormula.BackColor = Color.FromArgb(176, 248, 248)
 
@@ -350,7 +350,7 @@ Partial Public Class EBigCalculator
 
         i = Functs("Pai", r, r, r)
         If i = -1 Then
-            Call MsgBoxBC("πの計算が正常に行われませんでした。", 0, "πの計算")
+            Call MsgBoxBC("πの計算が正常に行われませんでした。", vbOKOnly, "πの計算")
             Exit Sub
         End If
 
@@ -367,12 +367,12 @@ Partial Public Class EBigCalculator
     Public Sub cmbNumPM()    '+/- Key
         If InStr(1, tbNum.Text, "正常値でない") <> Nothing Then Exit Sub
         If InStr(1, tbNum.Text, "ﾟ") <> Nothing Then    '度分秒
-            Call MsgBoxBC("度分秒表示の符号逆転はできません", 0, "符号逆転")
+            Call MsgBoxBC("度分秒表示の符号逆転はできません", vbOKOnly, "符号逆転")
             Exit Sub
         End If
 
         If Strings.Right(lbIR.Text, 17) = ": Recalled Memo.X" Then  'X付メモリ呼び出し中
-            Call MsgBoxBC("呼び出したX付変数は符号を逆転して入力できません。" & vbLf & "いったん、A～Eのメモリへ入れ、それを呼び出して符号を逆転して下さい。", 0, "符号逆転")
+            Call MsgBoxBC("呼び出したX付変数は符号を逆転して入力できません。" & vbLf & "いったん、A～Eのメモリへ入れ、それを呼び出して符号を逆転して下さい。", vbOKOnly, "符号逆転")
             Exit Sub
         End If
 
@@ -493,12 +493,12 @@ Partial Public Class EBigCalculator
             If InStr(1, tbNum.Text, "正常値でない") <> Nothing Then Exit Sub
             If tbFormula.Text <> "" Then
                 If InStr(1, tbNum.Text, "ﾟ") <> Nothing Then    '度分秒
-                    Call MsgBoxBC("度分秒表示のときは逆数をとれません", 0, "逆数")
+                    Call MsgBoxBC("度分秒表示のときは逆数をとれません", vbOKOnly, "逆数")
                     Exit Sub
                 End If
 
                 If Strings.Right(lbIR.Text, 17) = ": Recalled Memo.X" Then  'X付メモリ呼び出し中
-                    Call MsgBoxBC("呼び出したX付変数は逆数をとって入力できません。" & vbLf & "いったん、A～Eのメモリへ入れ、それを呼び出して逆数をとって下さい。", 0, "逆数")
+                    Call MsgBoxBC("呼び出したX付変数は逆数をとって入力できません。" & vbLf & "いったん、A～Eのメモリへ入れ、それを呼び出して逆数をとって下さい。", vbOKOnly, "逆数")
                     Exit Sub
                 End If
 
@@ -515,7 +515,7 @@ Partial Public Class EBigCalculator
 
                 ' Sign 0 marks zero; stop before dividing.
                 If p.Sign = 0 Then
-                    Call MsgBoxBC("ゼロの逆数はとれません。", 0, "逆数の計算")
+                    Call MsgBoxBC("ゼロの逆数はとれません。", vbOKOnly, "逆数の計算")
                     Exit Sub
                 End If
 
@@ -524,7 +524,7 @@ Partial Public Class EBigCalculator
                     r.ReSet(p.Precision, 1, 0, 1.0)
                     i = Functs("/", r, p, r)
                     If i = -1 Then
-                        Call MsgBoxBC("逆数の計算が正常に行われませんでした。", 0, "逆数の計算")
+                        Call MsgBoxBC("逆数の計算が正常に行われませんでした。", vbOKOnly, "逆数の計算")
                         Exit Sub
                     End If
 
@@ -569,7 +569,7 @@ Partial Public Class EBigCalculator
 
                         i = Functs("/", r, p, r)
                         If i = -1 Then
-                            Call MsgBoxBC("逆数の計算が正常に行われませんでした。", 0, "逆数の計算")
+                            Call MsgBoxBC("逆数の計算が正常に行われませんでした。", vbOKOnly, "逆数の計算")
                             Exit Sub
                         End If
 

@@ -495,15 +495,14 @@ Partial Public Class EBigCalculator
 
     Public Sub 逐次計算ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 逐次計算ToolStripMenuItem.Click
         If lbMode.Text = "逐次計算" Then
-            Call MsgBoxBC("ただいま、逐次計算実行中です。", 0, "計算モードの変更")
+            Call MsgBoxBC("ただいま、逐次計算実行中です。", vbOKOnly, "計算モードの変更")
         Else
-            ' A return of 7 leaves the mode unchanged.
             If MsgBoxBC("計算モードを逐次計算モードに切り替えます。" & vbCr &
                         "一般的な電卓と同様に、演算子や関数が入力される毎に計算をします。" & vbCr &
                         "関数計算は数値入力が先行し関数指定は後からとなります。" & vbCr &
                         "入力数値には、Xと２桁の数字で表した変数名が自動的に付けられます。" & vbCr &
                         "計算結果にも変数名が付けられ、その内容を示す数式も表示されます。" & vbCr &
-                        "また、現在の数式は数式欄へ表示されるので確認ができます。", 4, "計算モードの変更") = 7 Then
+                        "また、現在の数式は数式欄へ表示されるので確認ができます。", vbYesNo, "計算モードの変更") = MsgBoxResult.No Then
             Else
                 cmbEqual.Text = "＝"
                 cmbEqual.Font = New Font("ＭＳ Ｐゴシック", 12, FontStyle.Bold)

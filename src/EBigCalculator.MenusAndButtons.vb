@@ -3,21 +3,18 @@ Partial Public Class EBigCalculator
 
     '  '=============数式計算ToolStripMenuItem.Click:数式計算モードへの変更
     Public Sub 数式計算ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles 数式計算ToolStripMenuItem.Click
-        Dim f As Short
         ' Already in formula mode, so only a notice is shown.
         If (lbMode.Text = "数式計算") Then
-            Call MsgBoxBC("ただいま、数式計算実行中です。", 0, "計算モードの変更")
+            Call MsgBoxBC("ただいま、数式計算実行中です。", vbOKOnly, "計算モードの変更")
             Return
         End If
-        ' Style 4 is Yes/No, and No leaves the mode unchanged.
-        f = MsgBoxBC("計算モードを数式計算モードに切り替えます。" & Chr(13) &
+        If MsgBoxBC("計算モードを数式計算モードに切り替えます。" & Chr(13) &
                      "数式欄に数式を記入後 Execボタンをクリックします。" & Chr(13) &
                      "Xと２桁の数字で表示した変数が数式内にあれば入力要求があります。" & Chr(13) &
                      "入力すべき変数がなければ、即計算が実行され結果が表示されます。" & Chr(13) &
                      "変数の入力は、対応する数を数値欄へ記入後 Execボタンをクリックします。" & Chr(13) &
                      "全ての変数を入力し終われば計算が実行され結果が表示されます。" & Chr(13) &
-                     "なお、A～Eのメモリ内の数値を用いる場合は、あらかじめ保存しておきます。", 4, "計算モードの変更")
-        If (f = VbMsgBoxResult.No) Then Return
+                     "なお、A～Eのメモリ内の数値を用いる場合は、あらかじめ保存しておきます。", vbYesNo, "計算モードの変更") = MsgBoxResult.No Then Return
         cmbEqual.Text = "Exec"
         cmbEqual.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 10.0!, FontStyle.Bold)
         tbFormula.TabStop = True
@@ -53,29 +50,29 @@ Partial Public Class EBigCalculator
 
         If lbFigures.Tag <> "ScrolledCancel" Then
             Dim S As String = "Ａ～Ｅのメモリに保存したもの以外は失われます。"
-            ' Style 1 is OK/Cancel, and only OK applies the change. The warning grows with
-            ' size: one text for 2500 and above, another for 1500 and above.
+            ' Only OK applies the change. The warning grows with size: one text for 2500 and
+            ' above, another for 1500 and above.
             If (Ksize < KsizeS) Then
                 Dim S2 = "この有効桁数の変更を実施する場合には計算が初期化"
                 If (KsizeS >= 2500) Then
                     ks = MsgBoxBC("この有効桁数では、パソコンの性能によっては極端に計算時間が" & Chr(10) & "かかる場合があります。" & Chr(10) & S2 & "され、" & Chr(10) & S,
-                                       1, "桁数の大きな電卓有効桁数")
+                                       vbOKCancel, "桁数の大きな電卓有効桁数")
                 ElseIf (KsizeS >= 1500) Then
                     ks = MsgBoxBC("この有効桁数では、パソコンの性能によっては計算に時間がかかる" & Chr(10) & "場合があります。" & Chr(10) & "また、" & S2 & "され、" & Chr(10) & S,
-                                       1, "桁数の大きな電卓有効桁数")
+                                       vbOKCancel, "桁数の大きな電卓有効桁数")
                 Else
-                    ks = MsgBoxBC("この有効桁数の変更をすると計算が初期化され、" & Chr(10) & S, 1, "桁数の大きな電卓有効桁数")
+                    ks = MsgBoxBC("この有効桁数の変更をすると計算が初期化され、" & Chr(10) & S, vbOKCancel, "桁数の大きな電卓有効桁数")
                 End If
             Else
                 ' Shrinking the precision also trims memories A to E.
                 ks = MsgBoxBC("この有効桁数の変更をすると計算が初期化され、" & Chr(10) & S & Chr(10) &
-                              "Ａ～Ｅのメモリの有効桁も新たな有効桁数に合わせて削られます。", 1, "桁数の大きな電卓有効桁数")
+                              "Ａ～Ｅのメモリの有効桁も新たな有効桁数に合わせて削られます。", vbOKCancel, "桁数の大きな電卓有効桁数")
             End If
         Else
-            ks = VbMsgBoxResult.Cancel
+            ks = MsgBoxResult.Cancel
             lbFigures.Tag = ""
         End If
-        If (ks = VbMsgBoxResult.Cancel) Then
+        If (ks = MsgBoxResult.Cancel) Then
             KsizeS = Ksize
             ' A cancelled change that came from scrolling is marked "ScrolledCancel". The next
             ' call then skips the dialog, is treated as Cancel and clears the mark.
@@ -88,7 +85,7 @@ Partial Public Class EBigCalculator
         ' the current value.
         Ksize = KsizeS
         lbFigures.Text = Str(KsizeS)
-        If (ks = VbMsgBoxResult.Ok) Then
+        If (ks = MsgBoxResult.Ok) Then
             ' The old precision must be read before the clear, because cmbClear_Click
             ' recomputes Ksize and Nsize from lbFigures, and ReSize below needs the new Nsize.
             ' All five memories are assumed to share the precision of memory A.
@@ -121,13 +118,13 @@ Partial Public Class EBigCalculator
     Private Sub 標準200桁に戻すToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles 標準200桁に戻すToolStripMenuItem.Click
         ' Already at 200 digits, so only a notice is shown.
         If (CDbl(lbFigures.Text) = 200.0) Then
-            Call MsgBoxBC("ただいま、２００桁計算実行中です。", 0, "計算桁数の変更")
+            Call MsgBoxBC("ただいま、２００桁計算実行中です。", vbOKOnly, "計算桁数の変更")
             Return
         End If
         If (MsgBoxBC("有効桁数を 200桁へ変更すると計算が初期化され、" & Chr(10) &
                      "Ａ～Ｅのメモリに保存したもの以外は失われます。" & Chr(10) &
                      "有効桁数を小さくする場合、Ａ～Ｅのメモリ内の数値の" & Chr(10) &
-                     "有効桁数も削られて小さくなります。", 1, "桁数の大きな電卓有効桁数") <> VbMsgBoxResult.Ok) Then
+                     "有効桁数も削られて小さくなります。", vbOKCancel, "桁数の大きな電卓有効桁数") <> MsgBoxResult.Ok) Then
             Return
         End If
         lbFigures.Text = 200
@@ -235,7 +232,7 @@ Partial Public Class EBigCalculator
                             tbFormula.SelectionLength <> 0 And lbIR.Text = "数式の入力中" Then
             If MsgBoxBC("CEボタン（Delキー）は入力値全体を消去します。" & Chr(10) &
                         "部分的に消去する場合は入力エディトモードに入ってから行って下さい。" & Chr(10) &
-                        "入力値全体を消去していいですか。", 1, "入力値の消去") = VbMsgBoxResult.Cancel Then Return
+                        "入力値全体を消去していいですか。", vbOKCancel, "入力値の消去") = MsgBoxResult.Cancel Then Return
         End If
         If (lbMode.Text = "逐次計算") Then
             If (lbIR.Text = "Input") Then
@@ -489,7 +486,7 @@ Partial Public Class EBigCalculator
                 ElseIf (CtbAct = "Add") Then          '  メモリへの追加か
                     ' A display in degrees, minutes and seconds is refused for adding.
                     If InStr(1, tbNum.Text, "ﾟ") <> 0 Then
-                        Call MsgBoxBC(" 度分秒表示のときはメモリ加算できません", 0, "メモリへの加算")
+                        Call MsgBoxBC(" 度分秒表示のときはメモリ加算できません", vbOKOnly, "メモリへの加算")
                         Return
                     End If '2018.11.19 追加
                     i = CInt(Val(Strings.Right(lbX.Text, 2)))             ' ２桁数字メモリの番号抽出
@@ -506,10 +503,10 @@ Partial Public Class EBigCalculator
                 End If
             ElseIf (ni = 23) Then
                 If (CtbAct = "MeC") Then
-                    Call MsgBoxBC(" メモリＸを手動で消去することはできません", 0, "メモリＸの消去")
+                    Call MsgBoxBC(" メモリＸを手動で消去することはできません", vbOKOnly, "メモリＸの消去")
                 End If
                 If (CtbAct = "Add") Then
-                    Call MsgBoxBC(" メモリＸへ手動で加算・保存することはできません", 0, "メモリＸの加算・保存")
+                    Call MsgBoxBC(" メモリＸへ手動で加算・保存することはできません", vbOKOnly, "メモリＸの加算・保存")
                 End If
                 If (CtbAct = "ReC") Then
                     i = cmbMemoX.Tag

@@ -417,11 +417,11 @@ Partial Public Class EBigCalculator
     ''' <summary>
     ''' Every message, warnings included, sets lbX.Tag to "Err."; the button pressed is returned.
     ''' </summary>
-    Private Function MsgBoxBC(ByVal MsgSt As String, ByVal Response As Integer, ByVal Title As String) As Integer
-        Dim Index As Integer
-        Index = MsgBox(MsgSt, Response, Title)
+    Private Function MsgBoxBC(ByVal MsgSt As String, ByVal Buttons As Integer, ByVal Title As String) As Integer
+        Dim Result As Integer
+        Result = MsgBox(MsgSt, Buttons, Title)
         lbX.Tag = "Err."
-        Return Index
+        Return Result
     End Function
     Private Sub 電卓の形と色ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 電卓の形と色ToolStripMenuItem.Click
 
