@@ -334,27 +334,27 @@ Partial Public Class EBigCalculator
         CharCToCBtn(61) = 40
 
         KeyCTOCbtn(0, 0) = 21
-        KeyCTOCbtn(1, 0) = 113
+        KeyCTOCbtn(1, 0) = Keys.F2
         KeyCTOCbtn(0, 1) = 22
-        KeyCTOCbtn(1, 1) = 114
+        KeyCTOCbtn(1, 1) = Keys.F3
         KeyCTOCbtn(0, 2) = 23
-        KeyCTOCbtn(1, 2) = 115
+        KeyCTOCbtn(1, 2) = Keys.F4
         KeyCTOCbtn(0, 3) = 24
-        KeyCTOCbtn(1, 3) = 116
+        KeyCTOCbtn(1, 3) = Keys.F5
         KeyCTOCbtn(0, 4) = 14
-        KeyCTOCbtn(1, 4) = 119
+        KeyCTOCbtn(1, 4) = Keys.F8
         KeyCTOCbtn(0, 5) = 13
-        KeyCTOCbtn(1, 5) = 120
+        KeyCTOCbtn(1, 5) = Keys.F9
         KeyCTOCbtn(0, 6) = 40
-        KeyCTOCbtn(1, 6) = 13
+        KeyCTOCbtn(1, 6) = Keys.Enter
         KeyCTOCbtn(0, 7) = 40
-        KeyCTOCbtn(1, 7) = 108
+        KeyCTOCbtn(1, 7) = Keys.Separator
         KeyCTOCbtn(0, 10) = 25
-        KeyCTOCbtn(1, 10) = 83
+        KeyCTOCbtn(1, 10) = Keys.S
         KeyCTOCbtn(0, 11) = 26
-        KeyCTOCbtn(1, 11) = 67
+        KeyCTOCbtn(1, 11) = Keys.C
         KeyCTOCbtn(0, 12) = 27
-        KeyCTOCbtn(1, 12) = 84
+        KeyCTOCbtn(1, 12) = Keys.T
 
         MemoCollection.Add(cmbMemoA)
         MemoCollection.Add(cmbMemoB)

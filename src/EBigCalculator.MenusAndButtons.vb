@@ -8,12 +8,12 @@ Partial Public Class EBigCalculator
             Call MsgBoxBC("ただいま、数式計算実行中です。", vbOKOnly, "計算モードの変更")
             Return
         End If
-        If MsgBoxBC("計算モードを数式計算モードに切り替えます。" & Chr(13) &
-                     "数式欄に数式を記入後 Execボタンをクリックします。" & Chr(13) &
-                     "Xと２桁の数字で表示した変数が数式内にあれば入力要求があります。" & Chr(13) &
-                     "入力すべき変数がなければ、即計算が実行され結果が表示されます。" & Chr(13) &
-                     "変数の入力は、対応する数を数値欄へ記入後 Execボタンをクリックします。" & Chr(13) &
-                     "全ての変数を入力し終われば計算が実行され結果が表示されます。" & Chr(13) &
+        If MsgBoxBC("計算モードを数式計算モードに切り替えます。" & vbCr &
+                     "数式欄に数式を記入後 Execボタンをクリックします。" & vbCr &
+                     "Xと２桁の数字で表示した変数が数式内にあれば入力要求があります。" & vbCr &
+                     "入力すべき変数がなければ、即計算が実行され結果が表示されます。" & vbCr &
+                     "変数の入力は、対応する数を数値欄へ記入後 Execボタンをクリックします。" & vbCr &
+                     "全ての変数を入力し終われば計算が実行され結果が表示されます。" & vbCr &
                      "なお、A～Eのメモリ内の数値を用いる場合は、あらかじめ保存しておきます。", vbYesNo, "計算モードの変更") = MsgBoxResult.No Then Return
         cmbEqual.Text = "Exec"
         cmbEqual.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 10.0!, FontStyle.Bold)
@@ -55,17 +55,17 @@ Partial Public Class EBigCalculator
             If (Ksize < KsizeS) Then
                 Dim S2 = "この有効桁数の変更を実施する場合には計算が初期化"
                 If (KsizeS >= 2500) Then
-                    ks = MsgBoxBC("この有効桁数では、パソコンの性能によっては極端に計算時間が" & Chr(10) & "かかる場合があります。" & Chr(10) & S2 & "され、" & Chr(10) & S,
+                    ks = MsgBoxBC("この有効桁数では、パソコンの性能によっては極端に計算時間が" & vbLf & "かかる場合があります。" & vbLf & S2 & "され、" & vbLf & S,
                                        vbOKCancel, "桁数の大きな電卓有効桁数")
                 ElseIf (KsizeS >= 1500) Then
-                    ks = MsgBoxBC("この有効桁数では、パソコンの性能によっては計算に時間がかかる" & Chr(10) & "場合があります。" & Chr(10) & "また、" & S2 & "され、" & Chr(10) & S,
+                    ks = MsgBoxBC("この有効桁数では、パソコンの性能によっては計算に時間がかかる" & vbLf & "場合があります。" & vbLf & "また、" & S2 & "され、" & vbLf & S,
                                        vbOKCancel, "桁数の大きな電卓有効桁数")
                 Else
-                    ks = MsgBoxBC("この有効桁数の変更をすると計算が初期化され、" & Chr(10) & S, vbOKCancel, "桁数の大きな電卓有効桁数")
+                    ks = MsgBoxBC("この有効桁数の変更をすると計算が初期化され、" & vbLf & S, vbOKCancel, "桁数の大きな電卓有効桁数")
                 End If
             Else
                 ' Shrinking the precision also trims memories A to E.
-                ks = MsgBoxBC("この有効桁数の変更をすると計算が初期化され、" & Chr(10) & S & Chr(10) &
+                ks = MsgBoxBC("この有効桁数の変更をすると計算が初期化され、" & vbLf & S & vbLf &
                               "Ａ～Ｅのメモリの有効桁も新たな有効桁数に合わせて削られます。", vbOKCancel, "桁数の大きな電卓有効桁数")
             End If
         Else
@@ -121,9 +121,9 @@ Partial Public Class EBigCalculator
             Call MsgBoxBC("ただいま、２００桁計算実行中です。", vbOKOnly, "計算桁数の変更")
             Return
         End If
-        If (MsgBoxBC("有効桁数を 200桁へ変更すると計算が初期化され、" & Chr(10) &
-                     "Ａ～Ｅのメモリに保存したもの以外は失われます。" & Chr(10) &
-                     "有効桁数を小さくする場合、Ａ～Ｅのメモリ内の数値の" & Chr(10) &
+        If (MsgBoxBC("有効桁数を 200桁へ変更すると計算が初期化され、" & vbLf &
+                     "Ａ～Ｅのメモリに保存したもの以外は失われます。" & vbLf &
+                     "有効桁数を小さくする場合、Ａ～Ｅのメモリ内の数値の" & vbLf &
                      "有効桁数も削られて小さくなります。", vbOKCancel, "桁数の大きな電卓有効桁数") <> MsgBoxResult.Ok) Then
             Return
         End If
@@ -230,8 +230,8 @@ Partial Public Class EBigCalculator
         If _
             tbNum.SelectionLength <> 0 And Strings.Left(lbIR.Text, 5) = "Input" Or
                             tbFormula.SelectionLength <> 0 And lbIR.Text = "数式の入力中" Then
-            If MsgBoxBC("CEボタン（Delキー）は入力値全体を消去します。" & Chr(10) &
-                        "部分的に消去する場合は入力エディトモードに入ってから行って下さい。" & Chr(10) &
+            If MsgBoxBC("CEボタン（Delキー）は入力値全体を消去します。" & vbLf &
+                        "部分的に消去する場合は入力エディトモードに入ってから行って下さい。" & vbLf &
                         "入力値全体を消去していいですか。", vbOKCancel, "入力値の消去") = MsgBoxResult.Cancel Then Return
         End If
         If (lbMode.Text = "逐次計算") Then
@@ -468,7 +468,7 @@ Partial Public Class EBigCalculator
         If (lbIR.Text <> "数式の入力中") Then        '数式の入力状態でないとき
             ' Memory letters count from "A", so A gives 0 and E gives 4. "X" (code 88) gives
             ' 23, which is handled below.
-            ni = CShort(Asc(CtbChar) - Asc(Chr(65)))  '  メモリの指定文字なら 0 ～ 5
+            ni = Asc(CtbChar) - Asc("A")  '  メモリの指定文字なら 0 ～ 5
             If ((ni >= 0) And (ni <= 5)) Then         '
                 If (CtbAct = "MeC") Then              '  メモリの消去か
                     MemoAE(ni).ReSet(Nsize, 0, 0, 0.0)
