@@ -165,31 +165,31 @@ Partial Public Class EBigCalculator
         ' Each value equals the character length of the matching KeyLabels entry, for example 6
         ' for "Sinh-1" and 1 for "√". Keep the two tables in step when a label changes.
         For i = 0 To 38
-            KeyLabelCodes(i) = 1
+            KeyLabelLengths(i) = 1
         Next
-        KeyLabelCodes(6) = 3
-        KeyLabelCodes(11) = 3
-        KeyLabelCodes(13) = 2
-        KeyLabelCodes(14) = 2
-        KeyLabelCodes(17) = 2
-        KeyLabelCodes(18) = 3
-        KeyLabelCodes(19) = 3
-        KeyLabelCodes(20) = 3
-        KeyLabelCodes(21) = 5
-        KeyLabelCodes(22) = 5
-        KeyLabelCodes(23) = 5
-        KeyLabelCodes(24) = 4
-        KeyLabelCodes(25) = 4
-        KeyLabelCodes(26) = 4
-        KeyLabelCodes(27) = 6
-        KeyLabelCodes(28) = 6
-        KeyLabelCodes(29) = 6
-        KeyLabelCodes(30) = 2
-        KeyLabelCodes(31) = 3
-        KeyLabelCodes(32) = 2
-        KeyLabelCodes(33) = 3
-        KeyLabelCodes(34) = 5
-        KeyLabelCodes(35) = 3
+        KeyLabelLengths(6) = 3
+        KeyLabelLengths(11) = 3
+        KeyLabelLengths(13) = 2
+        KeyLabelLengths(14) = 2
+        KeyLabelLengths(17) = 2
+        KeyLabelLengths(18) = 3
+        KeyLabelLengths(19) = 3
+        KeyLabelLengths(20) = 3
+        KeyLabelLengths(21) = 5
+        KeyLabelLengths(22) = 5
+        KeyLabelLengths(23) = 5
+        KeyLabelLengths(24) = 4
+        KeyLabelLengths(25) = 4
+        KeyLabelLengths(26) = 4
+        KeyLabelLengths(27) = 6
+        KeyLabelLengths(28) = 6
+        KeyLabelLengths(29) = 6
+        KeyLabelLengths(30) = 2
+        KeyLabelLengths(31) = 3
+        KeyLabelLengths(32) = 2
+        KeyLabelLengths(33) = 3
+        KeyLabelLengths(34) = 5
+        KeyLabelLengths(35) = 3
 
         ' BtnChars, CmdCollection and the m_Act and CharCToCBtn indices below all rely on the same
         ' button order. Inserting a button means shifting every one of them.
@@ -412,21 +412,21 @@ Partial Public Class EBigCalculator
     ''' This rebuilds the seven-character settings string in the layout read at load.
     ''' </summary>
     Private Sub 終了ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終了ToolStripMenuItem.Click
-        Dim [CStr] As String
+        Dim TypeSt As String
         If lbMode.Text = "逐次計算" Then
-            [CStr] = "O"
+            TypeSt = "O"
         Else
-            [CStr] = "B"
+            TypeSt = "B"
         End If
-        [CStr] = [CStr] & BCColor
+        TypeSt = TypeSt & BCColor
         ' "000" is prefixed to pad the count to four characters, so "50" becomes "0050", "200"
         ' becomes "0200" and "3000" stays "3000".
-        [CStr] = [CStr] & Microsoft.VisualBasic.Right("000" & lbFigures.Text, 4)
-        [CStr] = [CStr] & Microsoft.VisualBasic.Left(lbAngle.Text, 1)
+        TypeSt = TypeSt & Microsoft.VisualBasic.Right("000" & lbFigures.Text, 4)
+        TypeSt = TypeSt & Microsoft.VisualBasic.Left(lbAngle.Text, 1)
         ' Type is written only when the string has changed, but Save always runs so that a newly
         ' stored Drive is kept.
-        If [CStr] <> BgBgCType Then
-            My.Settings.Type = [CStr]
+        If TypeSt <> BgBgCType Then
+            My.Settings.Type = TypeSt
         End If
         My.Settings.Save()
         Me.Dispose()

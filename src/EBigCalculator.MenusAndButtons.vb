@@ -358,7 +358,7 @@ Partial Public Class EBigCalculator
                         Return
                     End If
                     ' _xSteps is 1-based, and entry 1 is the first variable to ask for.
-                    _secondIndex = 1 : _currentXIndex = _xSteps(_secondIndex)
+                    _xStepIndex = 1 : _currentXIndex = _xSteps(_xStepIndex)
                     ' Two-digit variable name: 5 becomes "X05" and 12 becomes "X12".
                     lbX.Text = "X" & Strings.Right("0" & CStr(_currentXIndex), 2)
                     lbIR.Text = " Recalled Memo.X"
@@ -376,8 +376,8 @@ Partial Public Class EBigCalculator
                     If (lbIR.Text = "Input") Then XValues(_currentXIndex) = NumBox()
                     ' _xSteps is read before the bound check, so it must hold an entry at
                     ' index _inputMax + 1.
-                    _secondIndex += 1 : _currentXIndex = _xSteps(_secondIndex)
-                    If (_secondIndex > _inputMax) Then
+                    _xStepIndex += 1 : _currentXIndex = _xSteps(_xStepIndex)
+                    If (_xStepIndex > _inputMax) Then
                         lbIR.Text = "Input Terminated"
                         Call ExecFormula(tbFormula.Text)
                     Else

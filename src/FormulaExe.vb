@@ -191,7 +191,7 @@ Module FormulaExe
             Else
                 For l = 6 To 1 Step -1
                     For i = 0 To 37
-                        If EBigCalculator.KeyLabelCodes(i) = l AndAlso
+                        If EBigCalculator.KeyLabelLengths(i) = l AndAlso
                            StrComp(Mid(formula, p, l), EBigCalculator.KeyLabels(i), CompareMethod.Text) = 0 Then
                             ' ^2 ^3 は後に数字が続かないときだけ（^25 は ^ と 25）
                             If (i = 13 Or i = 14) And Mid(formula, p + 2, 1) Like "[0-9.]" Then Continue For

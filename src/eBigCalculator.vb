@@ -39,11 +39,11 @@ Partial Class EBigCalculator
     ''' </summary>
     Public Nsize, Ksize As Short
     ''' <summary>
-    ''' KeyLabels and KeyLabelCodes both have upper bound 38, so each holds 39 entries, indexes 0 to
+    ''' KeyLabels and KeyLabelLengths both have upper bound 38, so each holds 39 entries, indexes 0 to
     ''' 38.
     ''' </summary>
     Public KeyLabels(38) As String
-    Public KeyLabelCodes(38) As Short
+    Public KeyLabelLengths(38) As Short
     Public tbFormulaTag As String
     ''' <summary>
     ''' フォームのロード時点のタイトルバーの高さを格納するポイント型変数
@@ -92,7 +92,7 @@ Partial Class EBigCalculator
     ''' _xSteps, XValueLabels and _zValues each have upper bound 100, so each holds 101 slots.
     ''' </summary>
     Private ReadOnly _xSteps(100) As Short
-    Private _secondIndex As Short
+    Private _xStepIndex As Short
     Private ReadOnly XValueLabels(100) As String
     Private _zIndex As Short
     Private _zValues(100) As XGFloat
