@@ -179,7 +179,7 @@ Partial Public Class EBigCalculator
             _zIndex = 0
             ' The last space-separated token decides what comes next. FmPickUp = 2 is treated
             ' as a finished operand.
-            n = CShort(UBound(Split(tbFormula.Text, " ")))
+            n = UBound(Split(tbFormula.Text, " "))
             nTr = Split(tbFormula.Text, " ")(n)
             n = FormulaExe.FmPickUp(nTr)
             If n <> 2 Then
@@ -274,7 +274,7 @@ Partial Public Class EBigCalculator
 
         If tbFormula.Text <> "" Then
             _zIndex = 0
-            i = CShort(UBound(Split(tbFormula.Text, " ")))
+            i = UBound(Split(tbFormula.Text, " "))
             nFormula = Split(tbFormula.Text, " ")(i)
             i = FormulaExe.FmPickUp(nFormula)
             If i = 2 Then
@@ -330,14 +330,14 @@ ErrRtn:
         ' For "cep", an operator is appended only when the last token is neither type 2 nor
         ' 11. In those two cases nothing is changed.
         If ca = "cep" Then
-            l = CShort(UBound(Split(tbFormula.Text, " ")))
+            l = UBound(Split(tbFormula.Text, " "))
             l = FormulaExe.FmPickUp(Split(tbFormula.Text, " ")(l))
             If l <> 2 And l <> 11 Then
                 tbFormula.Text = tbFormula.Text + " " + c
                 Exit Sub
             End If
         ElseIf tbFormula.Text <> "" Then
-            l = CShort(UBound(Split(tbFormula.Text, " ")))
+            l = UBound(Split(tbFormula.Text, " "))
             l = FormulaExe.FmPickUp(Split(tbFormula.Text, " ")(l))
             ' If the formula ends in token type 3, 4 or 5, nothing is evaluated.
             If l <> 3 And l <> 4 And l <> 5 Then
@@ -447,7 +447,7 @@ Ret1:
         If XValues(_currentXIndex).Flags <> 1 Then GoTo Ret1
     End Sub
     Private Sub ExecFormula(ByVal Formla As String)
-        Dim n As String() = New String(100) {}
+        Dim n(100) As String
         Dim nn, nf As Short
 
         ' The parameter is overwritten; the formula is always read from tbFormulaTag.
@@ -504,7 +504,7 @@ ErrRtn:
             i = InStr(i, stm, "X")
             If i = 0 Then Exit Do
             i = i + 1
-            k = CShort(Val(Mid(stm, i, 2)))
+            k = Val(Mid(stm, i, 2))
             For j = 1 To nxmax
                 If k = nxs(j) Then GoTo TKB1
             Next
@@ -522,11 +522,9 @@ TKB1:
 #End Region
 #Region "---------------- Number Box Controls -----------------"
     Function NumBox() As XGFloat
-        Dim Nm As String
         Dim NumB As XGFloat
 
-        Nm = tbNum.Text
-        NumB = BaseFunc.MjToSj_C2X(Nm)
+        NumB = BaseFunc.MjToSj_C2X(tbNum.Text)
         ' Besides parsing the display, this relabels the current slot from lbIR.
         XValueLabels(_currentXIndex) = CommonRoutine.XnStSet(lbIR.Text)
         Return NumB
@@ -551,7 +549,7 @@ TKB1:
         lbIR.Text = "Input"
         lbX.Text = "X" + Strings.Right("0" & _currentXIndex, 2)
         If tbFormula.Text <> "" Then
-            i = CShort(UBound(Split(tbFormula.Text, " ")))
+            i = UBound(Split(tbFormula.Text, " "))
             nFormula = Split(tbFormula.Text, " ")(i)
             i = FormulaExe.FmPickUp(nFormula)
             ' A trailing operand is replaced by the new label so that two operands never sit

@@ -336,7 +336,7 @@ Partial Public Class EBigCalculator
         '数式テキスト出力
         i = UBound(Split(tbFormula.Text))
         If i = -1 Then
-            tbFormula.Text() = " " + lbX.Text
+            tbFormula.Text = " " + lbX.Text
         Else
             st = Split(tbFormula.Text)(i)
             ' The last space-separated token of the formula is replaced when FmPickUp rates it 2;
@@ -344,7 +344,7 @@ Partial Public Class EBigCalculator
             If FmPickUp(st) = 2 Then
                 tbFormula.Text = Replace(tbFormula.Text, st, lbX.Text)
             Else
-                tbFormula.Text() = tbFormula.Text + " " + lbX.Text
+                tbFormula.Text = tbFormula.Text + " " + lbX.Text
             End If
         End If
 
@@ -552,7 +552,7 @@ Partial Public Class EBigCalculator
                     If FmPickUp(st) = 2 Then
                         tbFormula.Text = Replace(tbFormula.Text, st, lbX.Text)
                     Else
-                        tbFormula.Text() = tbFormula.Text + " " + lbX.Text
+                        tbFormula.Text = tbFormula.Text + " " + lbX.Text
                     End If
 
                     ' The slot is read again from lbX because nx1Up may have moved it.

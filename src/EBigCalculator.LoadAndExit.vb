@@ -85,7 +85,7 @@ Partial Public Class EBigCalculator
         If BCColor = "9" Then Call 藤ToolStripMenuItem_Click(Nothing, Nothing)
         ' Val of a non-numeric field gives 0. That, or any count outside 50-3000, falls back to
         ' 200.
-        lbFigures.Text = CStr(Val(Mid(BgBgCType, 3, 4)))
+        lbFigures.Text = Val(Mid(BgBgCType, 3, 4))
         If Val(lbFigures.Text) < 50 Or Val(lbFigures.Text) > 3000 Then
             lbFigures.Text = "200"
         End If
@@ -195,7 +195,7 @@ Partial Public Class EBigCalculator
         ' button order. Inserting a button means shifting every one of them.
         For i = 0 To 9
             ' Character codes 48-57 give "0"-"9".
-            BtnChars(i) = CStr(Chr(i + 48))
+            BtnChars(i) = Chr(i + 48)
         Next
         BtnChars(10) = "."
         BtnChars(11) = "e+"
@@ -274,7 +274,7 @@ Partial Public Class EBigCalculator
         For i = 0 To 40
             CBtnCls(i) = New CBtnClass
             With CBtnCls(i)
-                .m_Cmd = CType(CmdCollection(i + 1), Button)
+                .m_Cmd = CmdCollection(i + 1)
                 .Character = BtnChars(i)
             End With
         Next
@@ -311,7 +311,7 @@ Partial Public Class EBigCalculator
             CharCToCBtn(i) = -1
         Next
         For i = 48 To 57
-            CharCToCBtn(i) = CShort(i - 48)
+            CharCToCBtn(i) = i - 48
         Next
         CharCToCBtn(46) = 10
         CharCToCBtn(69) = 11
@@ -367,17 +367,17 @@ Partial Public Class EBigCalculator
         For i = 0 To 5
             CBtnMemoCls(i) = New CBtnMemoClass
             With CBtnMemoCls(i)
-                .m_Cmd = CType(MemoCollection(i + 1), Button)
+                .m_Cmd = MemoCollection(i + 1)
                 .m_Cap = KeyLabels(i)
             End With
         Next
 
         ' The buffers take their size from the restored digit count.
-        Ksize = CShort(Val(lbFigures.Text))
+        Ksize = Val(lbFigures.Text)
         ' This is the number of 10-digit units, rounded up. For example, 200 digits gives
         ' Fix(19.99) + 1 = 20, and 205 gives Fix(20.49) + 1 = 21. The 0.01 stops an exact multiple
         ' of 10 from gaining an extra unit.
-        Nsize = CShort(Fix(Ksize / 10 - 0.01) + 1)
+        Nsize = Fix(Ksize / 10 - 0.01) + 1
         For i = 0 To 200
             XValues(i) = New XGFloat(Nsize)
         Next
@@ -401,7 +401,7 @@ Partial Public Class EBigCalculator
         ' Clear runs again now that the value buffers exist.
         Call cmbClear_Click(Nothing, Nothing)
         ' For example, 200 digits gives a maximum of 200 / 50 + 1 = 5.
-        NumberScrollBar.Maximum = CInt(Ksize / 50 + 1)
+        NumberScrollBar.Maximum = Ksize / 50 + 1
         _currentXIndex = -1
     End Sub
 

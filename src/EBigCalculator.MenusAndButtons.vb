@@ -16,7 +16,7 @@ Partial Public Class EBigCalculator
                      "全ての変数を入力し終われば計算が実行され結果が表示されます。" & vbCr &
                      "なお、A～Eのメモリ内の数値を用いる場合は、あらかじめ保存しておきます。", vbYesNo, "計算モードの変更") = MsgBoxResult.No Then Return
         cmbEqual.Text = "Exec"
-        cmbEqual.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 10.0!, FontStyle.Bold)
+        cmbEqual.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 10, FontStyle.Bold)
         tbFormula.TabStop = True
         lbMode.Text = "数式計算"
         ' lbMode is set first because cmbClear_Click chooses its labels and the focused box by
@@ -28,7 +28,7 @@ Partial Public Class EBigCalculator
         Dim SigDG As New SigDigits
         ' On Cancel the label is reset to the current Ksize. Str adds a leading space to
         ' positive numbers.
-        If (SigDG.ShowDialog(Me, CStr(lbFigures.Text)) = DialogResult.OK) Then
+        If (SigDG.ShowDialog(Me, lbFigures.Text) = DialogResult.OK) Then
             Call SigDigitsChange()                                    ' 2018.8.22　挿入
         Else
             lbFigures.Text = Str(Ksize)
@@ -41,10 +41,10 @@ Partial Public Class EBigCalculator
         Dim KsizeS, ks As Integer
         ' Rounds the requested digit count up to a multiple of 50. Example: 230 gives 279, and
         ' 279 minus 279 Mod 50 (29) is 250. A request of 200 stays 200.
-        KsizeS = CInt(Val(lbFigures.Text) + 49.0)
+        KsizeS = Val(lbFigures.Text) + 49
         KsizeS = KsizeS - KsizeS Mod 50
         If (KsizeS = Ksize) Then
-            lbFigures.Text = CInt(Ksize)
+            lbFigures.Text = Ksize
             Return
         End If
 
@@ -100,7 +100,7 @@ Partial Public Class EBigCalculator
             If (Ksize > 200) Then NumberScrollBar.Tag = True ' 2018.８.28
             ' One scroll step per 50 digits, plus one. Example: 250 digits gives 6 and 200
             ' gives 5.
-            NumberScrollBar.Maximum = CInt(Ksize / 50.0 + 1.0)
+            NumberScrollBar.Maximum = Ksize / 50 + 1
 
             ' When the precision grows, positions q+1 to Nsize of each memory are set to zero,
             ' so the widened values hold nothing beyond their old digits.
@@ -136,7 +136,7 @@ Partial Public Class EBigCalculator
             MemoAE(i) = MemoAE(i).ReSize(Nsize)
         Next
 
-        NumberScrollBar.Maximum = CInt(Ksize / 50.0 + 1.0)
+        NumberScrollBar.Maximum = Ksize / 50 + 1
         NumberScrollBar.Tag = False
     End Sub
     '  '=============DegreeToolStripMenuItem1.Click:角度を Degree 単位にする
@@ -174,7 +174,7 @@ Partial Public Class EBigCalculator
         ' The form is never narrower than 627. The number box takes the form height minus 305,
         ' with a minimum of 70. Example: a height of 400 gives 95.
         If (Me.Width < 627) Then Me.Width = 627                 ' 2018.8.22　追加
-        Nheight = CShort(Me.Height - 305)
+        Nheight = Me.Height - 305
         If (Nheight < 70) Then Nheight = 70
         tbNum.Height = Nheight
         tbNume.SetBounds(tbNume.Location.X, Nheight - 20, tbNume.Width, tbNume.Height)
@@ -186,11 +186,11 @@ Partial Public Class EBigCalculator
     Private Sub cmbClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbClear.Click
         ' -1 means no variable is currently being entered.
         _currentXIndex = -1
-        Ksize = CShort(Val(lbFigures.Text))
+        Ksize = Val(lbFigures.Text)
         ' Nsize is the number of ten-digit words needed for Ksize digits, rounded up. The 0.01
         ' stops an exact multiple of ten from gaining an extra word. Example: 200 gives
         ' Fix(19.99)+1 = 20, and 205 gives Fix(20.49)+1 = 21.
-        Nsize = CShort(Fix(Ksize / 10.0 - 0.01) + 1)
+        Nsize = Fix(Ksize / 10 - 0.01) + 1
         For i As Short = 0 To 200
             ' Flags = 1 marks a slot as empty, and the input and recall code treat any other
             ' flag as filled. All 201 slots, X00 to X200, are emptied.
@@ -223,7 +223,7 @@ Partial Public Class EBigCalculator
     '  '=============cmbClearEntry.Click:ClearEntry処理
     Private Sub cmbClearEntry_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbClearEntry.Click
         ' While the back button's tag ends in "Edit", these buttons do nothing.
-        If Strings.Right(CStr(cmbBack.Tag), 4) = "Edit" Then Return
+        If Strings.Right(cmbBack.Tag, 4) = "Edit" Then Return
         ' VB's And binds tighter than Or, so this reads as (number selection and input) or
         ' (formula selection and formula editing). Confirmation is asked only when part of the
         ' text is selected, because CE always erases the whole entry.
@@ -251,20 +251,20 @@ Partial Public Class EBigCalculator
     Private Sub cmbBack_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbBack.Click
         Dim q As String
         Dim Nchar As Short
-        If Strings.Right(CStr(cmbBack.Tag), 4) = "Edit" Then Return
+        If Strings.Right(cmbBack.Tag, 4) = "Edit" Then Return
         If (lbIR.Text = "Input") Then
             q = Mid(tbNum.Text, 2)
             ' An error message in the display is never shortened.
             If (InStr(1, q, "表示できません") <> 0) Then
                 Exit Sub
             End If
-            Nchar = CShort(Len(q))
+            Nchar = Len(q)
             If (Nchar <> 0) Then
                 tbNum.Text = Strings.Left(q, Nchar - 1)
             End If
         ElseIf (lbIR.Text = "数式の入力中") Then
             q = tbFormula.Text
-            Nchar = CShort(Len(q))
+            Nchar = Len(q)
             ' An empty formula is left unchanged.
             If Nchar = 0 Then
             Else
@@ -274,7 +274,7 @@ Partial Public Class EBigCalculator
     End Sub
     '  '=============CmdBtn_Control:数式状態での通常の追記
     Public Sub CmdBtn_Control(ByVal CtbChar As String, ByVal CtbAct As String) ' 数式状態での通常の追記
-        If Strings.Right(CStr(cmbBack.Tag), 4) = "Edit" Then Return
+        If Strings.Right(cmbBack.Tag, 4) = "Edit" Then Return
         If lbMode.Text = "逐次計算" Then
             If (CtbAct = "n1") Then    ' 数字 or 小数点 or e+ 入力  か
                 If (lbIR.Text = "Input") And (CtbChar = ".") And (InStr(1, tbNum.Text, ".") <> 0) Then Return ' 小数点入力で既に小数点がある場合は入力を受け取らない。
@@ -344,9 +344,7 @@ Partial Public Class EBigCalculator
                     tbFormula.SelectionLength = 0
                     tbFormula.SelectionStart = Len(tbFormula.Text)
                 ElseIf (Strings.Left(lbIR.Text, 5) <> "Input") And (Strings.Left(lbIR.Text, 15) <> " Recalled Memo.") And (tbFormula.Text <> "") Then
-                    Dim q As String
-                    q = FormulaExe.FmArrange(tbFormula.Text, XValues)
-                    tbFormula.Text = q
+                    tbFormula.Text = FormulaExe.FmArrange(tbFormula.Text, XValues)
                     XnnInputPrepare(_inputMax, _xSteps)
                     tbNum.Focus()
                     ' When _inputMax is 100 or more, nothing further happens on this press.
@@ -360,7 +358,7 @@ Partial Public Class EBigCalculator
                     ' _xSteps is 1-based, and entry 1 is the first variable to ask for.
                     _xStepIndex = 1 : _currentXIndex = _xSteps(_xStepIndex)
                     ' Two-digit variable name: 5 becomes "X05" and 12 becomes "X12".
-                    lbX.Text = "X" & Strings.Right("0" & CStr(_currentXIndex), 2)
+                    lbX.Text = "X" & Strings.Right("0" & _currentXIndex, 2)
                     lbIR.Text = " Recalled Memo.X"
                     ' A variable that already holds a value (Flags not 1) is shown as
                     ' recalled, so Exec accepts it without retyping. Otherwise it waits for
@@ -381,7 +379,7 @@ Partial Public Class EBigCalculator
                         lbIR.Text = "Input Terminated"
                         Call ExecFormula(tbFormula.Text)
                     Else
-                        lbX.Text = "X" & Strings.Right("0" & CStr(_currentXIndex), 2)
+                        lbX.Text = "X" & Strings.Right("0" & _currentXIndex, 2)
                         tbNum.Text = ""
                         lbIR.Text = " Recalled Memo.X"
                         If (XValues(_currentXIndex).Flags <> 1) Then
@@ -481,7 +479,7 @@ Partial Public Class EBigCalculator
                     tbNum.Text = SjToMj_X2C(MemoAE(ni))
                     ' The number in lbX selects the X slot that receives the recalled memory
                     ' and its label. Example: "X07" gives 7.
-                    i = CInt(Val(Strings.Right(lbX.Text, 2)))             '使用したメモリの数字をＸに格納
+                    i = Val(Strings.Right(lbX.Text, 2))             '使用したメモリの数字をＸに格納
                     XValues(i) = MemoAE(ni) : XValueLabels(i) = XnStSet(lbIR.Text)
                 ElseIf (CtbAct = "Add") Then          '  メモリへの追加か
                     ' A display in degrees, minutes and seconds is refused for adding.
@@ -489,7 +487,7 @@ Partial Public Class EBigCalculator
                         Call MsgBoxBC(" 度分秒表示のときはメモリ加算できません", vbOKOnly, "メモリへの加算")
                         Return
                     End If '2018.11.19 追加
-                    i = CInt(Val(Strings.Right(lbX.Text, 2)))             ' ２桁数字メモリの番号抽出
+                    i = Val(Strings.Right(lbX.Text, 2))             ' ２桁数字メモリの番号抽出
                     Dim XGF As XGFloat
                     ' Flag 0 means the slot holds the value itself, so that value is added
                     ' instead of one parsed back from the display.
@@ -515,7 +513,7 @@ Partial Public Class EBigCalculator
                     ' filled slot remains, nothing is shown and the Tag stays unchanged.
                     For ni = i To 0 Step -1
                         If (XValues(ni).Flags <> 1) Then
-                            lbX.Text = "X" & Strings.Right("0" & CStr(ni), 2)
+                            lbX.Text = "X" & Strings.Right("0" & ni, 2)
                             lbIR.Text = "= " & XValueLabels(ni) & "  : Recalled Memo.X"
                             tbNum.Text = SjToMj_X2C(XValues(ni))
                             If ni < 0 Then Exit For

@@ -37,7 +37,7 @@ Partial Public Class EBigCalculator
             If le Then
                 Ist = ""
                 For i = 1 To le
-                    Sst = Mid(st, CInt(i), 1)
+                    Sst = Mid(st, i, 1)
                     If Sst <> " " And Sst <> vbLf And Sst <> vbCr Then
                         Ist = Ist & Sst
                     End If
