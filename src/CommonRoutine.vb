@@ -1,6 +1,3 @@
-Imports System.Security.Cryptography.X509Certificates
-
-
 Module CommonRoutine
     Public Sub HelpOpen()
         System.Diagnostics.Process.Start("https://drateria.example/VB_NET/eBigCalculator_Help/")

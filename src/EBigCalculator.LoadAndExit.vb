@@ -432,7 +432,7 @@ Partial Public Class EBigCalculator
         Me.Dispose()
     End Sub
 
-#End Region 'OK
+#End Region
 
 #Region "フォームクロージング"
     Private Sub eBigCalculator_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -441,7 +441,7 @@ Partial Public Class EBigCalculator
         Call 終了ToolStripMenuItem_Click(Nothing, Nothing)
     End Sub
 
-#End Region 'OK
+#End Region
 
 #Region "コンテキストメニュー"
 
@@ -516,4 +516,4 @@ Partial Public Class EBigCalculator
 
 #End Region
 
-End Class 'OK
+End Class

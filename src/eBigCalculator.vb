@@ -52,7 +52,6 @@ Partial Class EBigCalculator
 
     Private vscbNumOldValue As Integer
 
-#Region " for SCAN START "
     ''' <summary>
     ''' ReadOnly only fixes which array the field refers to; its elements can still be assigned.
     ''' Upper bound 40 gives 41 slots.
@@ -70,13 +69,11 @@ Partial Class EBigCalculator
     ''' Upper bound 5 gives six slots, indexes 0 to 5.
     ''' </summary>
     Private ReadOnly CBtnMemoCls(5) As CBtnMemoClass
-#End Region
 
     ''' <summary>
     ''' Upper bound 4 gives five slots, indexes 0 to 4. Each slot is Nothing until it is assigned.
     ''' </summary>
     Private MemoAE(4) As XGFloat
-#Region " REF START "
     Private _currentXIndex As Short
     ''' <summary>
     ''' Upper bound 200 gives 201 slots, indexes 0 to 200. This field is not ReadOnly, so the whole
@@ -101,7 +98,6 @@ Partial Class EBigCalculator
     ''' Creating a Process object starts nothing; a process runs only once Start is called on it.
     ''' </summary>
     Public eProcess As New System.Diagnostics.Process
-#End Region
     Public SFLocation, SFLocation2 As System.Drawing.Point     'Location for setting form
     ''' <summary>
     ''' With Option Strict On, late binding is not allowed, so using this value needs an explicit
