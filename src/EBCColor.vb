@@ -31,10 +31,6 @@ Public Class EBCColor
     Public Sub rbColorZ_Click(sender As Object, e As EventArgs) Handles rbColorZ.Click
         ColorSet(Me.rbColorZ)
     End Sub
-    ''' <summary>
-    ''' Members are read late-bound from Object, so any control with Text, BackColor and ForeColor
-    ''' works here.
-    ''' </summary>
     Private Sub ColorSet(ByRef rbColor As Object)
         ' Stores the scheme number without the access-key ampersand, so "&3" is saved as "3".
         EBigCalculator.BCColor = Replace(rbColor.text, "&", "")
@@ -45,8 +41,6 @@ Public Class EBCColor
 
 
     Private Sub btnReturn_Click(sender As Object, e As EventArgs) Handles btnReturn.Click
-        ' Closing a form shown by ShowDialog only hides it, and unlike Hide it lets the owner be
-        ' enabled again.
         Me.Close()
     End Sub
 

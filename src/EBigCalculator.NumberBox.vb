@@ -26,8 +26,6 @@ Partial Public Class EBigCalculator
             '◇入力修正
             ' 「空白」と「改行」を取り除き　途中の「E」は「e」に
             Dim s1 As String = tbNum.Text
-            ' Lengths and positions are Int16, so text longer than 32767 characters raises an
-            ' overflow.
             Dim i As Int16, le As Int16, j As Int16
             Dim Rs As String, Ist As String, st As String
             Dim Sst As String, Est As String
@@ -265,8 +263,7 @@ Partial Public Class EBigCalculator
     End Sub
 
     ''' <summary>
-    ''' Labels from L5Label on stay hidden when tbNum is under 75 px high. TorF is ByVal, so the
-    ''' caller's value is kept.
+    ''' Labels from L5Label on stay hidden when tbNum is under 75 px high.
     ''' </summary>
     Private Sub vscbNumAndldL1to35(ByVal TorF As Boolean)
         L1Label.Visible = TorF
